@@ -9,6 +9,10 @@ Public Class bladesetup
         AddHandler Me.MouseDown, AddressOf Me_MouseDown
     End Sub
 
+    Private Sub Me_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        mouseOffset = New Point(-e.X, -e.Y)
+    End Sub
+
     'this function controls the movement of the borderless window enabling you to move it around
     Private Sub Me_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Me.MouseMove
         ' The form has no border, so it is moved by placing it at the screen cursor position plus
@@ -22,7 +26,7 @@ Public Class bladesetup
     End Sub
 
     Private Sub bladesetup_Exit(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
-        Form1.Close()
+        Welcome1.Close()
 
     End Sub
 
@@ -599,7 +603,7 @@ abbrechen:
         IO.Directory.Delete(txtTarget.Text, True)
 ende:
 
-        Form1.Refresh()
+        Welcome1.Refresh()
         Application.Exit()
     End Sub
 
@@ -655,7 +659,7 @@ ende:
         Dim mysum As Long
         Dim path As String = txtTarget.Text
 
-        Dim lengths() As Long = My.Computer.FileSystem.GetFiles(path, FileIO.SearchOption.SearchAllSubDirectories, "*.*").Select(Function(file) GetFileLength(file)).ToArray()
+        Dim lengths() As Long = My.Computer.FileSystem.GetFiles(path, FileIO.SearchOption.SearchAllSubDirectories, "*.*").Select(AddressOf GetFileLength).ToArray()
 
         mysum = lengths.Sum
         prgProgress.Value = mysum / 100
