@@ -1,0 +1,78 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Creates the main form as the program's start does, through My.MyApplication.
+''' </summary>
+Friend Class TestApplication
+    Inherits Global.Blade_Runner_Installer.My.MyApplication
+
+    Friend Shared Function Start() As bladesetup
+        Dim app As New TestApplication()
+        app.OnCreateMainForm()
+        Dim form = DirectCast(app.MainForm, bladesetup)
+        form.Show()
+        Ui.Pump()
+        Return form
+    End Function
+End Class
+
+Friend Module Ui
+
+    Friend Sub Pump()
+        For i = 1 To 20
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Next
+    End Sub
+
+    Friend Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 60)
+        Dim deadline = Date.Now.AddSeconds(seconds)
+        Do Until condition()
+            If Date.Now > deadline Then Throw New TimeoutException("The condition was not met in time.")
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Friend Sub Click(ByVal control As Control)
+        control.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+    End Sub
+End Module
+
+''' <summary>
+''' Reads and answers every message box that opens while it lives, in order, from a timer on the
+''' test's thread; a box with no answer left gets OK.
+''' </summary>
+Friend Class MessageBoxes
+    Implements IDisposable
+
+    Friend ReadOnly Texts As New List(Of String)
+    Private ReadOnly answers As Queue(Of DialogResult)
+    Private ReadOnly answered As New HashSet(Of Form)
+    Private WithEvents timer As New Timer With {.Interval = 50}
+
+    Friend Sub New(ByVal ParamArray replies() As DialogResult)
+        answers = New Queue(Of DialogResult)(replies)
+        timer.Start()
+    End Sub
+
+    Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
+        Dim boxes As List(Of Form)
+        Try
+            boxes = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible).ToList()
+        Catch ex As InvalidOperationException
+            Exit Sub
+        End Try
+        For Each box In boxes.Where(Function(b) answered.Add(b))
+            Texts.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
+            Dim reply = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+            box.BeginInvoke(New MethodInvoker(Sub() box.DialogResult = reply))
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+End Class
