@@ -36,6 +36,18 @@ Friend Module Ui
         Loop
     End Sub
 
+    Friend Sub Run(ByVal program As String, ByVal ParamArray args() As String)
+        Dim info As New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False}
+        Using p = Process.Start(info)
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
+    Friend Function NewFolderName(ByVal prefix As String) As String
+        Return IO.Path.Combine(IO.Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))
+    End Function
+
     Friend Sub Click(ByVal control As Control)
         control.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
     End Sub
@@ -74,5 +86,22 @@ Friend Class MessageBoxes
 
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' The sample disc of stubs/disc.sh, holding BASE and CD1 to CD(lastDisc), mounted at Root.
+''' </summary>
+Friend Class SampleDisc
+    Implements IDisposable
+
+    Friend ReadOnly Root As String = NewFolderName("blade-disc-")
+
+    Friend Sub New(Optional ByVal lastDisc As Integer = 4)
+        Ui.Run("bash", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "disc.sh"), "mount", Root, CStr(lastDisc))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run("bash", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "disc.sh"), "umount", Root)
     End Sub
 End Class

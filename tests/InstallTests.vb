@@ -1,0 +1,102 @@
+Imports Res = Blade_Runner_Installer.My.Resources.Resources
+
+Public Class InstallTests
+
+    ''' <summary>
+    ''' Shows the options page with a language, a new target folder and the source found on the disc.
+    ''' </summary>
+    Private Shared Function Options(ByVal target As String) As bladesetup
+        Dim form = TestApplication.Start()
+        form.btContinue.PerformClick()
+        form.cmbLanguage.Text = "English"
+        form.txtTarget.Text = target
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub NextFindsTheDiscAtItsMountPoint()
+        Using disc As New SampleDisc(), form = TestApplication.Start()
+            form.btContinue.PerformClick()
+            Assert.True(form.lblSource.Visible)
+            Assert.Equal(disc.Root, form.lblSource.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InstallCopiesTheDiscsPatchesAndStartsTheBatchFile()
+        Dim target = NewFolderName("blade-target-")
+        Dim bin = NewFolderName("blade-bin-")
+        Dim started = Path.Combine(bin, "started")
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "patchblade.bat"), "#!/bin/sh" & vbLf & "{ pwd; cat patchblade.bat; } > '" & started & "'" & vbLf)
+        Run("chmod", "+x", Path.Combine(bin, "patchblade.bat"))
+        Dim desktop = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+        Directory.CreateDirectory(desktop)
+        File.Delete(Path.Combine(desktop, "Blade Runner.lnk"))
+        Dim oldPath = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        Try
+            Using disc As New SampleDisc(), boxes As New MessageBoxes(), form = Options(target)
+                form.chkShortcut.Checked = True
+                form.start_install.PerformClick()
+                WaitFor(Function() boxes.Texts.Count = 3)
+                WaitFor(Function() Not form.Installation.IsBusy)
+
+                Assert.Equal("Matching files were found. Setup is starting now ...", boxes.Texts(0))
+                Assert.StartsWith("On www.retro-classics.example you can search for a file called 'HDFRAMES.DAT'.", boxes.Texts(1))
+                Assert.Equal("Finished! You can run Blade Runner with the blade2012.exe in " & target & ". Thank you for using my installer. Have fun!", boxes.Texts(2))
+                Assert.Equal("Finished!", form.lblProgress.Text)
+
+                For Each name In {"BASE/STARTUP.MIX", "CD1/CDFRAMES.DAT", "CD2/2.TLK", "CD3/3.TLK", "CD4/OUTTAKE4.MIX"}
+                    Dim copy = Path.Combine(target, Path.GetFileName(name).Replace("CDFRAMES", "HDFRAMES"))
+                    Assert.Equal(File.ReadAllText(Path.Combine(disc.Root, name)), File.ReadAllText(copy))
+                    Assert.Equal(File.GetLastWriteTime(Path.Combine(disc.Root, name)), File.GetLastWriteTime(copy))
+                Next
+                Assert.False(File.Exists(Path.Combine(target, "CDFRAMES.DAT")))
+                Assert.Equal(Res.BLADEINI_ENG, File.ReadAllBytes(Path.Combine(target, "BLADE.INI")))
+                Assert.Equal(Res.BLADE2, File.ReadAllBytes(Path.Combine(target, "BLADE.EXE")))
+                Assert.Equal(New DateTime(2011, 11, 1, 9, 20, 50), File.GetLastWriteTime(Path.Combine(target, "BLADE.EXE")))
+                Assert.Equal(New DateTime(2011, 11, 8, 12, 25, 24), File.GetLastWriteTime(Path.Combine(target, "BLADE.ICO")))
+                Assert.Equal(New DateTime(2012, 9, 18, 16, 29, 27), File.GetLastWriteTime(Path.Combine(target, "BLADE2012.EXE")))
+                Assert.Equal(New DateTime(2011, 11, 8, 18, 28, 57), File.GetLastWriteTime(Path.Combine(target, "bladerunner.rtf")))
+                For Each name In {"Blade.sdb", "aqrit.cfg", "ddraw.dll"}
+                    Assert.True(File.Exists(Path.Combine(target, name)), name)
+                Next
+                Assert.Contains("TargetPath=" & target & "\BLADE.exe", File.ReadAllLines(Path.Combine(desktop, "Blade Runner.lnk")))
+                WaitFor(Function() File.Exists(started), 10)
+                Assert.Equal(target & vbLf & Text.Encoding.UTF8.GetString(Res.patchblade), File.ReadAllText(started))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+            Directory.Delete(bin, True)
+            If Directory.Exists(target) Then Directory.Delete(target, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CancelAtTheDisc2PromptDeletesTheTarget()
+        Dim target = NewFolderName("blade-target-")
+        Using disc As New SampleDisc(1), boxes As New MessageBoxes(DialogResult.OK, DialogResult.Cancel), form = Options(target)
+            form.start_install.PerformClick()
+            WaitFor(Function() boxes.Texts.Count = 3)
+            WaitFor(Function() Not form.Installation.IsBusy)
+            Assert.Equal({"Please insert Disc 2.", "Copying has been cancelled."}, boxes.Texts.Skip(1))
+            Assert.False(Directory.Exists(target))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SourceWithoutBladeExeIsRefusedAndTheInstallerWaitsAgain()
+        Dim target = NewFolderName("blade-target-")
+        Using boxes As New MessageBoxes(), form = Options(target)
+            form.lblSource.Text = Path.GetTempPath()
+            form.lblSource.Visible = True
+            form.start_install.PerformClick()
+            Click(form.imgDisc)
+            Assert.Equal({"Sorry, the files in your inserted disc don't match the Blade Runner game files. Make sure you inserted the correct disc and selected the right paths.",
+                          "The installer is still waiting for your disc! CD1 is required, please insert this one."}, boxes.Texts)
+            Assert.Equal("", form.lblSource.Text)
+            Assert.False(Directory.Exists(target))
+        End Using
+    End Sub
+End Class
