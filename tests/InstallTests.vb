@@ -15,10 +15,33 @@ Public Class InstallTests
 
     <Fact>
     Public Sub NextFindsTheDiscAtItsMountPoint()
-        Using disc As New SampleDisc(), form = TestApplication.Start()
+        Using disc As New SampleDisc(), boxes As New Dialogs(), form = TestApplication.Start()
             form.btContinue.PerformClick()
             Assert.True(form.lblSource.Visible)
             Assert.Equal(disc.Root, form.lblSource.Text)
+            Click(form.imgDisc)
+            Assert.Equal({"You can proceed with the installation!"}, boxes.Texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InvalidChoicesAreRefusedBeforeAnyCopy()
+        Dim target = NewFolderName("blade-target-")
+        Using boxes As New Dialogs(), form = Options(target)
+            form.lblSource.Text = Path.GetTempPath()
+            For Each choice In {"/tmp/Windows", "C:\"}
+                form.txtTarget.Text = choice
+                form.start_install.PerformClick()
+            Next
+            form.txtTarget.Text = target
+            form.lblFreeSpace.Text = "Drive is not accessible."
+            form.start_install.PerformClick()
+            form.lblFreeSpace.Text = "Free space: 12.5 Gb"
+            form.cmbLanguage.Text = ""
+            form.start_install.PerformClick()
+            Assert.Equal({"Invalid directory.", "Invalid directory.", "Drive is not accessible.", "Invalid language."}, boxes.Texts)
+            Assert.True(form.start_install.Visible)
+            Assert.False(form.Installation.IsBusy Or Directory.Exists(target))
         End Using
     End Sub
 
@@ -36,7 +59,7 @@ Public Class InstallTests
         Dim oldPath = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
         Try
-            Using disc As New SampleDisc(), boxes As New MessageBoxes(), form = Options(target)
+            Using disc As New SampleDisc(), boxes As New Dialogs(), form = Options(target)
                 form.chkShortcut.Checked = True
                 form.start_install.PerformClick()
                 WaitFor(Function() boxes.Texts.Count = 3)
@@ -77,7 +100,7 @@ Public Class InstallTests
     <Fact>
     Public Sub CancelAtTheDisc2PromptDeletesTheTarget()
         Dim target = NewFolderName("blade-target-")
-        Using disc As New SampleDisc(1), boxes As New MessageBoxes(DialogResult.OK, DialogResult.Cancel), form = Options(target)
+        Using disc As New SampleDisc(1), boxes As New Dialogs(DialogResult.OK, DialogResult.Cancel), form = Options(target)
             form.start_install.PerformClick()
             WaitFor(Function() boxes.Texts.Count = 3)
             WaitFor(Function() Not form.Installation.IsBusy)
@@ -90,7 +113,7 @@ Public Class InstallTests
     <Fact>
     Public Sub SourceWithoutBladeExeIsRefusedAndTheInstallerWaitsAgain()
         Dim target = NewFolderName("blade-target-")
-        Using boxes As New MessageBoxes(), form = Options(target)
+        Using boxes As New Dialogs(), form = Options(target)
             form.lblSource.Text = Path.GetTempPath()
             form.lblSource.Visible = True
             form.start_install.PerformClick()

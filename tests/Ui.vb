@@ -61,10 +61,10 @@ Friend Module Ui
 End Module
 
 ''' <summary>
-''' Reads and answers every message box that opens while it lives, in order, from a timer on the
-''' test's thread; a box with no answer left gets OK.
+''' Reads and answers every message box and folder dialog that opens while it lives, in order, from
+''' a timer on the test's thread, by clicking the button of the answer; a box with no answer left gets OK.
 ''' </summary>
-Friend Class MessageBoxes
+Friend Class Dialogs
     Implements IDisposable
 
     Friend ReadOnly Texts As New List(Of String)
@@ -80,14 +80,16 @@ Friend Class MessageBoxes
     Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
         Dim boxes As List(Of Form)
         Try
-            boxes = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible).ToList()
+            boxes = Application.OpenForms.Cast(Of Form).Where(Function(f) {"MessageBoxForm", "DialogForm"}.Contains(f.GetType().Name) AndAlso f.Visible).ToList()
         Catch ex As InvalidOperationException
             Exit Sub
         End Try
         For Each box In boxes.Where(Function(b) answered.Add(b))
-            Texts.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
-            Dim reply = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
-            box.BeginInvoke(New MethodInvoker(Sub() box.DialogResult = reply))
+            Dim text = box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Texts.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
+            Dim reply = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK).ToString()
+            Dim button = box.Controls.OfType(Of Button)().First(Function(b) b.Text = reply)
+            box.BeginInvoke(New MethodInvoker(AddressOf button.PerformClick))
         Next
     End Sub
 
