@@ -28,7 +28,6 @@ Public Class InstallTests
     Public Sub InvalidChoicesAreRefusedBeforeAnyCopy()
         Dim target = NewFolderName("blade-target-")
         Using boxes As New Dialogs(), form = Options(target)
-            form.lblSource.Text = Path.GetTempPath()
             For Each choice In {"/tmp/Windows", "C:\"}
                 form.txtTarget.Text = choice
                 form.start_install.PerformClick()
