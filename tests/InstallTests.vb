@@ -63,7 +63,6 @@ Public Class InstallTests
                 form.start_install.PerformClick()
                 WaitFor(Function() boxes.Texts.Count = 3)
                 WaitFor(Function() Not form.Installation.IsBusy)
-                StopSound()
 
                 Assert.Equal("Matching files were found. Setup is starting now ...", boxes.Texts(0))
                 Assert.StartsWith("On www.retro-classics.example you can search for a file called 'HDFRAMES.DAT'.", boxes.Texts(1))
@@ -103,7 +102,6 @@ Public Class InstallTests
             form.start_install.PerformClick()
             WaitFor(Function() boxes.Texts.Count = 3)
             WaitFor(Function() Not form.Installation.IsBusy)
-            StopSound()
             Assert.Equal({"Please insert Disc 2.", "Copying has been cancelled."}, boxes.Texts.Skip(1))
             Assert.False(Directory.Exists(target))
         End Using

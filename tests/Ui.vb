@@ -36,13 +36,6 @@ Friend Module Ui
         Loop
     End Sub
 
-    ''' <summary>
-    ''' Stops the program's looping install sound, which only the end of the process stops otherwise.
-    ''' </summary>
-    Friend Sub StopSound()
-        Global.Blade_Runner_Installer.My.MyProject.Computer.Audio.Stop()
-    End Sub
-
     Friend Sub Run(ByVal program As String, ByVal ParamArray args() As String)
         Dim info As New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False}
         Using p = Process.Start(info)
