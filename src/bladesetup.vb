@@ -259,7 +259,6 @@ Public Class bladesetup
                     outfs.Write(buffer, 0, i)
                     n += i
                     Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
-                    Application.DoEvents()
                 Loop Until (DateiLaenge = n)
 
 
@@ -271,7 +270,6 @@ Public Class bladesetup
                 fs.Close()
                 outfs.Close()
                 target_date.LastWriteTime = source_date.LastWriteTime
-                Application.DoEvents()
 
 
             Next
@@ -297,7 +295,6 @@ Public Class bladesetup
                         outfs.Write(buffer, 0, i)
                         n += i
                         Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
-                        Application.DoEvents()
                     Loop Until (DateiLaenge = n)
 
 
@@ -306,7 +303,6 @@ Public Class bladesetup
                     fs.Close()
                     outfs.Close()
                     target_date.LastWriteTime = source_date.LastWriteTime
-                    Application.DoEvents()
                 End If
             Next
 
@@ -369,7 +365,6 @@ Public Class bladesetup
                         outfs.Write(buffer, 0, i)
                         n += i
                         Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
-                        Application.DoEvents()
                     Loop Until (DateiLaenge = n)
 
 
@@ -378,7 +373,6 @@ Public Class bladesetup
                     fs.Close()
                     outfs.Close()
                     target_date.LastWriteTime = source_date.LastWriteTime
-                    Application.DoEvents()
                 End If
             Next
 
@@ -427,7 +421,6 @@ Public Class bladesetup
                         outfs.Write(buffer, 0, i)
                         n += i
                         Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
-                        Application.DoEvents()
                     Loop Until (DateiLaenge = n)
 
 
@@ -436,7 +429,6 @@ Public Class bladesetup
                     fs.Close()
                     outfs.Close()
                     target_date.LastWriteTime = source_date.LastWriteTime
-                    Application.DoEvents()
                 End If
             Next
 
@@ -485,7 +477,6 @@ Public Class bladesetup
                         outfs.Write(buffer, 0, i)
                         n += i
                         Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
-                        Application.DoEvents()
                     Loop Until (DateiLaenge = n)
 
 
@@ -494,11 +485,9 @@ Public Class bladesetup
                     fs.Close()
                     outfs.Close()
                     target_date.LastWriteTime = source_date.LastWriteTime
-                    Application.DoEvents()
                 End If
             Next
 
-            Application.DoEvents()
             Call SetLabelText(lblProgress, "Standby ...")
             Call SetLabelText(lblProgress, "Setting file attributes ...")
 
