@@ -233,10 +233,9 @@ Public Class bladesetup
     ''' </summary>
     Private Sub Installation_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Installation.DoWork
 
-        IO.Directory.CreateDirectory(txtTarget.Text)
-
         Try
 
+            IO.Directory.CreateDirectory(txtTarget.Text)
 
             For Each file In My.Computer.FileSystem.GetFiles(lblSource.Text & "\BASE\", FileIO.SearchOption.SearchTopLevelOnly)
 
@@ -577,6 +576,7 @@ Public Class bladesetup
             ' Any failure ends the application, and files copied so far stay in the target folder.
             MsgBox("An error occurred while copying files: " & ex.Message)
             Application.Exit()
+            Exit Sub
         End Try
 
         MsgBox("On www.retro-classics.example you can search for a file called 'HDFRAMES.DAT'. This file is necessary to see all player models from the sequences 2 to 4. So, please download this file (310 Mb) and replace it with the old one in your game directory which has a file size of 190 Mb!")

@@ -108,6 +108,30 @@ Public Class InstallTests
     End Sub
 
     <Fact>
+    Public Sub AnErrorShowsItsMessageAndEndsTheInstallWithoutFinishing()
+        Dim installedBefore = NewFolderName("blade-target-")
+        Dim notAFolder = NewFolderName("blade-file-")
+        Directory.CreateDirectory(installedBefore)
+        File.WriteAllText(Path.Combine(installedBefore, "HDFRAMES.DAT"), "")
+        File.WriteAllText(notAFolder, "")
+        Try
+            Using disc As New SampleDisc()
+                For Each target In {installedBefore, Path.Combine(notAFolder, "game")}
+                    Using boxes As New Dialogs(), form = Options(target)
+                        form.start_install.PerformClick()
+                        WaitFor(Function() Not form.Installation.IsBusy)
+                        Assert.Equal(2, boxes.Texts.Count)
+                        Assert.StartsWith("An error occurred while copying files: ", boxes.Texts(1))
+                    End Using
+                Next
+            End Using
+        Finally
+            Directory.Delete(installedBefore, True)
+            File.Delete(notAFolder)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SourceWithoutBladeExeIsRefusedAndTheInstallerWaitsAgain()
         Dim target = NewFolderName("blade-target-")
         Using boxes As New Dialogs(), form = Options(target)
