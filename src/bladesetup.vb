@@ -233,6 +233,9 @@ Public Class bladesetup
     ''' </summary>
     Private Sub Installation_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Installation.DoWork
 
+        Dim targetExisted As Boolean = IO.Directory.Exists(txtTarget.Text)
+        Dim copiedFiles As New List(Of String)
+
         Try
 
             IO.Directory.CreateDirectory(txtTarget.Text)
@@ -244,6 +247,7 @@ Public Class bladesetup
                 ' FileMode.Create truncates a file that already exists under this name, so BASE
                 ' files always replace what is in the target folder.
                 Dim outfs As New FileStream(txtTarget.Text & "\" & File_Name, FileMode.Create)
+                copiedFiles.Add(txtTarget.Text & "\" & File_Name)
                 ' The length is taken once when the file is opened, and the copy ends when the
                 ' copied byte count reaches exactly that figure.
                 Dim DateiLaenge = fs.Length
@@ -284,6 +288,7 @@ Public Class bladesetup
 
                     Dim fs As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
                     Dim outfs As New FileStream(txtTarget.Text & "\" & File_Name, FileMode.Create)
+                    copiedFiles.Add(txtTarget.Text & "\" & File_Name)
                     Dim DateiLaenge = fs.Length
                     Dim n As Long = 0
                     Dim buffer(16384) As Byte
@@ -334,8 +339,7 @@ Public Class bladesetup
 
                     Else
                         ' Cancel leaves the Try block and jumps to abbrechen, which deletes the
-                        ' whole target folder recursively, including files that were there before
-                        ' setup ran.
+                        ' files this run copied, and the target folder when this run created it.
                         GoTo abbrechen
 
                     End If
@@ -354,6 +358,7 @@ Public Class bladesetup
 
                     Dim fs As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
                     Dim outfs As New FileStream(txtTarget.Text & "\" & File_Name, FileMode.Create)
+                    copiedFiles.Add(txtTarget.Text & "\" & File_Name)
                     Dim DateiLaenge = fs.Length
                     Dim n As Long = 0
                     Dim buffer(16384) As Byte
@@ -410,6 +415,7 @@ Public Class bladesetup
 
                     Dim fs As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
                     Dim outfs As New FileStream(txtTarget.Text & "\" & File_Name, FileMode.Create)
+                    copiedFiles.Add(txtTarget.Text & "\" & File_Name)
                     Dim DateiLaenge = fs.Length
                     Dim n As Long = 0
                     Dim buffer(16384) As Byte
@@ -466,6 +472,7 @@ Public Class bladesetup
 
                     Dim fs As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
                     Dim outfs As New FileStream(txtTarget.Text & "\" & File_Name, FileMode.Create)
+                    copiedFiles.Add(txtTarget.Text & "\" & File_Name)
                     Dim DateiLaenge = fs.Length
                     Dim n As Long = 0
                     Dim buffer(16384) As Byte
@@ -587,9 +594,10 @@ Public Class bladesetup
 abbrechen:
 
         MsgBox("Copying has been cancelled.")
-        ' The recursive delete removes everything under txtTarget.Text, not only the files this
-        ' run copied.
-        IO.Directory.Delete(txtTarget.Text, True)
+        For Each copiedFile In copiedFiles
+            IO.File.Delete(copiedFile)
+        Next
+        If Not targetExisted Then IO.Directory.Delete(txtTarget.Text, True)
 ende:
 
         Welcome1.Refresh()

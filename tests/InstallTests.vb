@@ -96,15 +96,27 @@ Public Class InstallTests
     End Sub
 
     <Fact>
-    Public Sub CancelAtTheDisc2PromptDeletesTheTarget()
+    Public Sub CancelAtTheDisc2PromptDeletesOnlyWhatTheInstallMade()
         Dim target = NewFolderName("blade-target-")
-        Using disc As New SampleDisc(1), boxes As New Dialogs(DialogResult.OK, DialogResult.Cancel), form = Options(target)
-            form.start_install.PerformClick()
-            WaitFor(Function() boxes.Texts.Count = 3)
-            WaitFor(Function() Not form.Installation.IsBusy)
-            Assert.Equal({"Please insert Disc 2.", "Copying has been cancelled."}, boxes.Texts.Skip(1))
+        Dim existing = NewFolderName("blade-existing-")
+        Directory.CreateDirectory(existing)
+        File.WriteAllText(Path.Combine(existing, "notes.txt"), "not the installer's")
+        Try
+            Using disc As New SampleDisc(1)
+                For Each folder In {target, existing}
+                    Using boxes As New Dialogs(DialogResult.OK, DialogResult.Cancel), form = Options(folder)
+                        form.start_install.PerformClick()
+                        WaitFor(Function() boxes.Texts.Count = 3)
+                        WaitFor(Function() Not form.Installation.IsBusy)
+                        Assert.Equal({"Please insert Disc 2.", "Copying has been cancelled."}, boxes.Texts.Skip(1))
+                    End Using
+                Next
+            End Using
             Assert.False(Directory.Exists(target))
-        End Using
+            Assert.Equal({Path.Combine(existing, "notes.txt")}, Directory.GetFiles(existing))
+        Finally
+            Directory.Delete(existing, True)
+        End Try
     End Sub
 
     <Fact>
