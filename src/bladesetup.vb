@@ -218,7 +218,7 @@ Public Class bladesetup
         Application.DoEvents()
         processing.Stop()
         processing.Enabled = False
-        prgProgress.Value = 13400000
+        prgProgress.Value = prgProgress.Maximum
         lblProgress.Text = "Finished!"
         btCancel.Visible = False
         lblHeadline.Text = "Finished"
