@@ -261,7 +261,7 @@ Public Class bladesetup
                     i = fs.Read(buffer, 0, buffer.Length)
                     outfs.Write(buffer, 0, i)
                     n += i
-                    Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
+                    Call SetLabelText(lblProgress, "Current file: " & File_Name)
                 Loop Until (DateiLaenge = n)
 
 
@@ -298,7 +298,7 @@ Public Class bladesetup
                         i = fs.Read(buffer, 0, buffer.Length)
                         outfs.Write(buffer, 0, i)
                         n += i
-                        Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
+                        Call SetLabelText(lblProgress, "Current file: " & File_Name)
                     Loop Until (DateiLaenge = n)
 
 
@@ -368,7 +368,7 @@ Public Class bladesetup
                         i = fs.Read(buffer, 0, buffer.Length)
                         outfs.Write(buffer, 0, i)
                         n += i
-                        Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
+                        Call SetLabelText(lblProgress, "Current file: " & File_Name)
                     Loop Until (DateiLaenge = n)
 
 
@@ -425,7 +425,7 @@ Public Class bladesetup
                         i = fs.Read(buffer, 0, buffer.Length)
                         outfs.Write(buffer, 0, i)
                         n += i
-                        Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
+                        Call SetLabelText(lblProgress, "Current file: " & File_Name)
                     Loop Until (DateiLaenge = n)
 
 
@@ -482,7 +482,7 @@ Public Class bladesetup
                         i = fs.Read(buffer, 0, buffer.Length)
                         outfs.Write(buffer, 0, i)
                         n += i
-                        Call SetLabelText(lblProgress, "Current file: " & File_Name.ToString())
+                        Call SetLabelText(lblProgress, "Current file: " & File_Name)
                     Loop Until (DateiLaenge = n)
 
 
