@@ -150,9 +150,7 @@ Public Class bladesetup
             Disc.Enabled = False
             lblBrowse.Visible = False
             chkPatchFiles.Visible = False
-            ' CInt turns the designer's 9.0 pt into 9, so the label becomes 10 pt.
-            Dim fontSize As Integer = CInt(lblProgress.Font.Size)
-            lblProgress.Font = New Font(lblProgress.Font.FontFamily, fontSize + 1)
+            lblProgress.Font = New Font(lblProgress.Font.FontFamily, lblProgress.Font.Size + 1)
             lblHeadline.Text = "Installing ..."
             lblText.Text = "Please wait while installing Blade Runner. Got problems with other classic games? Visit http://www.retro-classics.example"
             prgProgress.Visible = True
