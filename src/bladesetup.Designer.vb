@@ -43,7 +43,7 @@ Partial Class bladesetup
         Me.lblHeadline = New System.Windows.Forms.Label()
         Me.imgDisc = New System.Windows.Forms.PictureBox()
         Me.lblSource = New System.Windows.Forms.Label()
-        Me.lblBrowse = New System.Windows.Forms.PictureBox()
+        Me.imgBrowse = New System.Windows.Forms.PictureBox()
         Me.txtTarget = New System.Windows.Forms.TextBox()
         Me.btContinue = New System.Windows.Forms.Button()
         Me.FreierSpei = New System.Windows.Forms.Timer(Me.components)
@@ -55,7 +55,7 @@ Partial Class bladesetup
         CType(Me.imgInfo, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.imgExit, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.imgDisc, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.lblBrowse, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgBrowse, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'btBrowse
@@ -227,16 +227,16 @@ Partial Class bladesetup
         Me.lblSource.Text = "C:\"
         Me.lblSource.Visible = False
         '
-        'lblBrowse
+        'imgBrowse
         '
-        Me.lblBrowse.BackColor = System.Drawing.Color.Transparent
-        Me.lblBrowse.Image = My.Resources.Resources.ordner
-        Me.lblBrowse.Location = New System.Drawing.Point(229, 232)
-        Me.lblBrowse.Name = "lblBrowse"
-        Me.lblBrowse.Size = New System.Drawing.Size(16, 16)
-        Me.lblBrowse.TabIndex = 49
-        Me.lblBrowse.TabStop = False
-        Me.lblBrowse.Visible = False
+        Me.imgBrowse.BackColor = System.Drawing.Color.Transparent
+        Me.imgBrowse.Image = My.Resources.Resources.ordner
+        Me.imgBrowse.Location = New System.Drawing.Point(229, 232)
+        Me.imgBrowse.Name = "imgBrowse"
+        Me.imgBrowse.Size = New System.Drawing.Size(16, 16)
+        Me.imgBrowse.TabIndex = 49
+        Me.imgBrowse.TabStop = False
+        Me.imgBrowse.Visible = False
         '
         'txtTarget
         '
@@ -357,7 +357,7 @@ Partial Class bladesetup
         Me.Controls.Add(Me.btCancel)
         Me.Controls.Add(Me.prgProgress)
         Me.Controls.Add(Me.txtTarget)
-        Me.Controls.Add(Me.lblBrowse)
+        Me.Controls.Add(Me.imgBrowse)
         Me.Controls.Add(Me.imgDisc)
         Me.Controls.Add(Me.lblSource)
         Me.Controls.Add(Me.lblProgress)
@@ -380,7 +380,7 @@ Partial Class bladesetup
         CType(Me.imgInfo, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.imgExit, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.imgDisc, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.lblBrowse, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgBrowse, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -404,7 +404,7 @@ Partial Class bladesetup
     Friend WithEvents lblHeadline As System.Windows.Forms.Label
     Friend WithEvents imgDisc As System.Windows.Forms.PictureBox
     Friend WithEvents lblSource As System.Windows.Forms.Label
-    Friend WithEvents lblBrowse As System.Windows.Forms.PictureBox
+    Friend WithEvents imgBrowse As System.Windows.Forms.PictureBox
     Friend WithEvents txtTarget As System.Windows.Forms.TextBox
     Friend WithEvents btContinue As System.Windows.Forms.Button
     Friend WithEvents FreierSpei As System.Windows.Forms.Timer

@@ -148,7 +148,7 @@ Public Class bladesetup
             FreierSpei.Enabled = False
             Disc.Stop()
             Disc.Enabled = False
-            lblBrowse.Visible = False
+            imgBrowse.Visible = False
             chkPatchFiles.Visible = False
             lblProgress.Font = New Font(lblProgress.Font.FontFamily, lblProgress.Font.Size + 1)
             lblHeadline.Text = "Installing ..."
@@ -708,7 +708,7 @@ ende:
 
     End Sub
 
-    Private Sub icon_folder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblBrowse.Click
+    Private Sub icon_folder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles imgBrowse.Click
         My.Computer.Audio.Play(My.Resources._01, AudioPlayMode.Background)
 
         If target.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -791,7 +791,7 @@ ende:
         cmbLanguage.Visible = True
         lblCheck.Visible = True
         lblText.Text = "Now insert your Blade Runner Disc 1. Afterwards specify a directory where you want to install Blade Runner and start the installation."
-        lblBrowse.Visible = True
+        imgBrowse.Visible = True
         imgDisc.Visible = True
         Disc.Start()
         Disc.Enabled = True
