@@ -50,7 +50,7 @@ Partial Class bladesetup
         Me.lblFreeSpace = New System.Windows.Forms.Label()
         Me.chkShortcut = New System.Windows.Forms.CheckBox()
         Me.chkPatchFiles = New System.Windows.Forms.CheckBox()
-        Me.lblCheck = New System.Windows.Forms.Label()
+        Me.lblLanguage = New System.Windows.Forms.Label()
         Me.cmbLanguage = New System.Windows.Forms.ComboBox()
         CType(Me.imgInfo, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.imgExit, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -313,19 +313,19 @@ Partial Class bladesetup
         Me.chkPatchFiles.UseVisualStyleBackColor = False
         Me.chkPatchFiles.Visible = False
         '
-        'lblCheck
+        'lblLanguage
         '
-        Me.lblCheck.AutoSize = True
-        Me.lblCheck.BackColor = System.Drawing.Color.Transparent
-        Me.lblCheck.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblCheck.ForeColor = System.Drawing.Color.White
-        Me.lblCheck.Location = New System.Drawing.Point(231, 198)
-        Me.lblCheck.Name = "lblCheck"
-        Me.lblCheck.Size = New System.Drawing.Size(66, 15)
-        Me.lblCheck.TabIndex = 59
-        Me.lblCheck.Text = "Language:"
-        Me.lblCheck.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.lblCheck.Visible = False
+        Me.lblLanguage.AutoSize = True
+        Me.lblLanguage.BackColor = System.Drawing.Color.Transparent
+        Me.lblLanguage.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLanguage.ForeColor = System.Drawing.Color.White
+        Me.lblLanguage.Location = New System.Drawing.Point(231, 198)
+        Me.lblLanguage.Name = "lblLanguage"
+        Me.lblLanguage.Size = New System.Drawing.Size(66, 15)
+        Me.lblLanguage.TabIndex = 59
+        Me.lblLanguage.Text = "Language:"
+        Me.lblLanguage.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.lblLanguage.Visible = False
         '
         'cmbLanguage
         '
@@ -349,7 +349,7 @@ Partial Class bladesetup
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.ClientSize = New System.Drawing.Size(683, 357)
         Me.Controls.Add(Me.cmbLanguage)
-        Me.Controls.Add(Me.lblCheck)
+        Me.Controls.Add(Me.lblLanguage)
         Me.Controls.Add(Me.chkPatchFiles)
         Me.Controls.Add(Me.chkShortcut)
         Me.Controls.Add(Me.lblFreeSpace)
@@ -411,7 +411,7 @@ Partial Class bladesetup
     Friend WithEvents lblFreeSpace As System.Windows.Forms.Label
     Friend WithEvents chkShortcut As System.Windows.Forms.CheckBox
     Friend WithEvents chkPatchFiles As System.Windows.Forms.CheckBox
-    Friend WithEvents lblCheck As System.Windows.Forms.Label
+    Friend WithEvents lblLanguage As System.Windows.Forms.Label
     Friend WithEvents cmbLanguage As System.Windows.Forms.ComboBox
 
 End Class

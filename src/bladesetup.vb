@@ -133,7 +133,7 @@ Public Class bladesetup
             lblTarget.Visible = False
             lblProgress.Visible = True
             cmbLanguage.Visible = False
-            lblCheck.Visible = False
+            lblLanguage.Visible = False
             ' The polling timers are stopped so Path_Tick cannot rewrite lblSource.Text, which
             ' DoWork reads as the source root, and FreierSpei_Tick cannot rewrite lblFreeSpace
             ' while copying.
@@ -789,7 +789,7 @@ ende:
         lblHeadline.Text = "Installation options"
 
         cmbLanguage.Visible = True
-        lblCheck.Visible = True
+        lblLanguage.Visible = True
         lblText.Text = "Now insert your Blade Runner Disc 1. Afterwards specify a directory where you want to install Blade Runner and start the installation."
         imgBrowse.Visible = True
         imgDisc.Visible = True
@@ -869,7 +869,7 @@ ende:
 
     End Sub
 
-    Private Sub lblCheck_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblCheck.Click
+    Private Sub lblLanguage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblLanguage.Click
 
     End Sub
 End Class
